@@ -317,3 +317,10 @@ Public Class GUI
         If cbLanguage.SelectedIndex = 4 Then Sprache = "italian"
     End Sub
 End Class
+
+Module Audio
+    ''' <summary>
+    ''' Whether a sound is playing; Disc_Tick_1 reads it.
+    ''' </summary>
+    Public Plays As Boolean
+End Module

@@ -12,6 +12,18 @@ Partial Public Class Init
             Application.Exit()
         End If
     End Sub
+    Private Function IsAdmin() As Boolean
+        Return New Security.Principal.WindowsPrincipal(Security.Principal.WindowsIdentity.GetCurrent()).IsInRole(Security.Principal.WindowsBuiltInRole.Administrator)
+    End Function
+    ''' <summary>
+    ''' Starts this program again with administrator rights; a refusal is taken quietly.
+    ''' </summary>
+    Private Sub RestartElevated()
+        Try
+            Process.Start(New ProcessStartInfo(Application.ExecutablePath) With {.Verb = "runas", .UseShellExecute = True})
+        Catch ex As System.ComponentModel.Win32Exception
+        End Try
+    End Sub
     Private Sub Thread_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles Thread.DoWork
         My.Computer.Audio.Play(My.Resources.sndSplsh, AudioPlayMode.Background)
 
