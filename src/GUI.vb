@@ -226,7 +226,7 @@ Public Class GUI
             ' PATCH.BAT runs with the game folder as its working directory, so its relative paths
             ' point there.
             Directory.SetCurrentDirectory(Zielverzeichnis)
-            Process.Start(Zielverzeichnis & "\PATCH.BAT")
+            Process.Start(Zielverzeichnis & "\PATCH.BAT").WaitForExit()
             File.Delete(Zielverzeichnis & "\PATCH.BAT")
             ' INSTALL.WIN is built from the disc's INSTALL.NFS.
             My.Computer.FileSystem.RenameFile(Zielverzeichnis & "\INSTALL.NFS", "INSTALL.WIN")
