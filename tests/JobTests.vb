@@ -34,22 +34,19 @@ Public Class JobTests
         Dim image As String = IO.Path.GetTempFileName()
         Shell("truncate", "-s 4M " & image)
         Shell("mkfs.ext2", "-q -F " & image)
-        IO.Directory.CreateDirectory("/F")
-        Shell("mount", "-o loop " & image & " /F")
-        Try
-            Run(Sub()
-                    Forms.GUI.Show()
-                    Forms.GUI.txtZiel.Text = "/F/games"
-                    Assert.True(WaitFor(Function() Forms.GUI.lblSpeicher.Text.StartsWith("Free space: 0")))
-                    Assert.Equal(Color.LightPink, Forms.GUI.lblSpeicher.ForeColor)
-                    Forms.GUI.txtZiel.Text = "C:\Games\Need for Speed II"
-                    Assert.True(WaitFor(Function() Forms.GUI.lblSpeicher.Text = "Drive is not accessible."))
-                    Assert.Equal(Color.LightPink, Forms.GUI.lblSpeicher.ForeColor)
+        Mounted(image, "/F",
+                Sub()
+                    Run(Sub()
+                            Forms.GUI.Show()
+                            Forms.GUI.txtZiel.Text = "/F/games"
+                            Assert.True(WaitFor(Function() Forms.GUI.lblSpeicher.Text.StartsWith("Free space: 0")))
+                            Assert.Equal(Color.LightPink, Forms.GUI.lblSpeicher.ForeColor)
+                            Forms.GUI.txtZiel.Text = "C:\Games\Need for Speed II"
+                            Assert.True(WaitFor(Function() Forms.GUI.lblSpeicher.Text = "Drive is not accessible."))
+                            Assert.Equal(Color.LightPink, Forms.GUI.lblSpeicher.ForeColor)
+                        End Sub)
                 End Sub)
-        Finally
-            Shell("umount", "/F")
-            IO.File.Delete(image)
-        End Try
+        IO.File.Delete(image)
     End Sub
 
     <Fact>

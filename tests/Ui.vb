@@ -111,10 +111,13 @@ Module Ui
         Return folder
     End Function
 
-    ''' <summary>Runs body with the folder bind-mounted at the two-character drive root, such as /E.</summary>
-    Public Sub Mounted(folder As String, root As String, body As Action)
+    ''' <summary>
+    ''' Runs body with the folder bind-mounted, or the file system image loop-mounted, at the
+    ''' two-character drive root, such as /E.
+    ''' </summary>
+    Public Sub Mounted(source As String, root As String, body As Action)
         IO.Directory.CreateDirectory(root)
-        Shell("mount", "--bind " & folder & " " & root)
+        Shell("mount", If(IO.Directory.Exists(source), "--bind ", "-o loop ") & source & " " & root)
         Try
             body()
         Finally
