@@ -41,6 +41,7 @@ Public Class InstallTests
             Assert.True(File.Exists(Path.Combine(target, name)), name)
         Next
         Assert.False(File.Exists(Path.Combine(target, "PATCH.BAT")))
+        Assert.Equal("PATCH.BAT ran in " & target, File.ReadAllText(Path.Combine(target, "PATCH.LOG")))
         Assert.Equal("path=/EGAMEDATA" & vbLf & "lang=4nnfrench", File.ReadAllText(Path.Combine(target, "install.win")))
         Dim desktop As String = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
         For Each shortcut As String() In {({target, "Start 3dfx", "NFS2SEA"}), ({target, "Start DD", "NFS2SEN"}),
