@@ -162,6 +162,7 @@ Public Class GUI
         Catch ex As Exception
             MessageBox.Show(ex.Message)
             Application.Exit()
+            Exit Sub
         End Try
         Try
             Dim topDatei As String : Dim topDaten As Byte()

@@ -27,7 +27,7 @@ Partial Public Class Init
     Private Sub Thread_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles Thread.DoWork
         My.Computer.Audio.Play(My.Resources.sndSplsh, AudioPlayMode.Background)
 
-        GUI.Refresh()
+        Me.Invoke(Sub() GUI.Refresh())
         Me.DoubleBuffered = True
         ' The two-second sleep keeps the splash up before RunWorkerCompleted shows GUI.
         System.Threading.Thread.Sleep(2000)

@@ -5,6 +5,7 @@ Module Setup
         Dim gr As Graphics = GUI.CreateGraphics
         ' Integer division places the screenshot at (200, 150), sized 594 by 201.
         gr.DrawImage(My.Resources.SCRN01, 600 \ 3, 450 \ 3, 594, 201)
+        gr.Dispose()
     End Sub
     ''' <summary>
     ''' Installation starts only if the search file exists on the source path and the target passes
