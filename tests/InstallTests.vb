@@ -26,6 +26,8 @@ Public Class InstallTests
                             Assert.False(Forms.GUI.Controls.Contains(Forms.GUI.btnStart))
                             Assert.True(WaitFor(Function() Forms.GUI.lblWelcome.Text = "Finished!" AndAlso Forms.GUI.lblStatus.Text = "Finished!", 60))
                             Assert.Equal("Finished! You are able to play Need for Speed II in 3dfx!", Seen.Last)
+                            ' Mono saves both keys 3 s after they change; none may be left to save when the run ends.
+                            Assert.True(WaitFor(Function() Directory.GetFiles(Environment.GetEnvironmentVariable("MONO_REGISTRY_PATH"), "values.xml", SearchOption.AllDirectories).Length = 2))
                         End Sub)
                 End Sub)
         For Each name As String In {"NFS2SEN.EXE", "FEDATA/CONFIG/CONFIG.DAT", "GAMEDATA/TRACKS/SE/TR00.TRI"}
