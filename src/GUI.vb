@@ -92,10 +92,10 @@ Public Class GUI
             If HasFinished = True Then
                 Application.Exit()
             Else
-                Dim Community As Integer = MessageBox.Show("Setup hasn't finished yet. Do you really want to abort the installation?", "Are you sure?", MessageBoxButtons.YesNo)
+                Dim Antwort As DialogResult = MessageBox.Show("Setup hasn't finished yet. Do you really want to abort the installation?", "Are you sure?", MessageBoxButtons.YesNo)
                 ' HasFinished is checked again after the dialog, because the worker can finish
                 ' while the message box is open.
-                If Community = DialogResult.No Then MessageBox.Show("Cool!") Else If Community = DialogResult.Yes Then If HasFinished = False Then Application.Exit() Else MessageBox.Show("In the meantime the installation has been completed. Too late!")
+                If Antwort = DialogResult.No Then MessageBox.Show("Cool!") Else If Antwort = DialogResult.Yes Then If HasFinished = False Then Application.Exit() Else MessageBox.Show("In the meantime the installation has been completed. Too late!")
             End If
         Catch ex As Exception
         End Try
@@ -136,7 +136,7 @@ Public Class GUI
     End Sub
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
-        Dim Community As MsgBoxResult = MsgBox("Are you sure you want to cancel?", MsgBoxStyle.YesNo) : If Community = MsgBoxResult.Yes Then Close()
+        Dim Antwort As MsgBoxResult = MsgBox("Are you sure you want to cancel?", MsgBoxStyle.YesNo) : If Antwort = MsgBoxResult.Yes Then Close()
     End Sub
 
     Delegate Sub SetLabelTextInvoker(ByVal [Label] As Label, ByVal Text As String)
