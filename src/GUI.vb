@@ -78,7 +78,7 @@ Public Class GUI
     Private Sub GUI_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Opacity is set to 0 here so that styOpacitySrt can fade the form in. Setting
         ' cbLanguage.Text to "German" selects index 0, which keeps Sprache as "german".
-        Me.Refresh() : Me.Opacity = 0 : Me.DoubleBuffered = True : styOpacitySrt.Enabled = True : lblGame.Text = Spielname & " # " + Version : lblWelcome.Text = "Hi " + Environment.UserName + "!" : txtZiel.Text = Zielverzeichnis.ToString() : lblText.Text = "Welcome to the " + Spielname + " setup program. This new installation wizard is fully compatible with Windows 64-bit computers and also contains every available Update for the game." : Ordner.Description = "Select a directory where you want to install " & Spielname : cbLanguage.Text = "German" : FreierSpei.Enabled = True : FreierSpei.Start() : Me.Refresh()
+        Me.Refresh() : Me.Opacity = 0 : Me.DoubleBuffered = True : styOpacitySrt.Enabled = True : lblGame.Text = Spielname & " # " + Version : lblWelcome.Text = "Hi " + Environment.UserName + "!" : txtZiel.Text = Zielverzeichnis : lblText.Text = "Welcome to the " + Spielname + " setup program. This new installation wizard is fully compatible with Windows 64-bit computers and also contains every available Update for the game." : Ordner.Description = "Select a directory where you want to install " & Spielname : cbLanguage.Text = "German" : FreierSpei.Enabled = True : FreierSpei.Start() : Me.Refresh()
     End Sub
 
     Private Sub styOpacitySrt_Tick(sender As Object, e As EventArgs) Handles styOpacitySrt.Tick
@@ -172,7 +172,7 @@ Public Class GUI
                 ' elements, because VB takes the bound as the upper index. For an empty file, the
                 ' loop runs once and stops when Summe = 0 = length.
                 topDatei = Path.GetFileName(GameRoot) : Dim stmQuelle As New FileStream(GameRoot, FileMode.Open, FileAccess.Read, FileShare.Read) : Dim stmZiel As New FileStream(Zielverzeichnis & "\" & topDatei, FileMode.Create) : Dim Quellenlaenge As Long = stmQuelle.Length : Dim Summe As Long = 0 : Dim GelesenePuffer As Integer : Dim BlockGroesse As Integer = 65536
-                topDaten = New Byte(BlockGroesse) {} : Do : GelesenePuffer = stmQuelle.Read(topDaten, 0, topDaten.Length) : stmZiel.Write(topDaten, 0, GelesenePuffer) : Summe = Summe + GelesenePuffer : SetLabelText(lblStatus, "File: " + topDatei.ToString()) : Application.DoEvents() : Loop Until Quellenlaenge = Summe
+                topDaten = New Byte(BlockGroesse) {} : Do : GelesenePuffer = stmQuelle.Read(topDaten, 0, topDaten.Length) : stmZiel.Write(topDaten, 0, GelesenePuffer) : Summe = Summe + GelesenePuffer : SetLabelText(lblStatus, "File: " + topDatei) : Application.DoEvents() : Loop Until Quellenlaenge = Summe
                 ' The timestamp is set after both streams are closed, so that the flush on Close
                 ' does not overwrite it.
                 Dim SrcDateiinfo As New FileInfo(GameRoot) : Dim DestDateiinfo As New FileInfo(Zielverzeichnis & "\" & topDatei) : stmQuelle.Close() : stmZiel.Close() : DestDateiinfo.LastWriteTime = SrcDateiinfo.LastWriteTime : Application.DoEvents()
@@ -183,10 +183,10 @@ Public Class GUI
                 If subVerzeichnis.Contains("FEDATA") Or subVerzeichnis.Contains("GAMEDATA") Then
                     ' Substring(3) removes the drive root, e.g. "E:\GAMEDATA\CONFIG" becomes
                     ' "GAMEDATA\CONFIG". This relies on Quellverzeichnis being a drive root.
-                    Directory.CreateDirectory(Zielverzeichnis & "\" & subVerzeichnis.ToString.Substring(3))
+                    Directory.CreateDirectory(Zielverzeichnis & "\" & subVerzeichnis.Substring(3))
                     For Each subDatei As String In My.Computer.FileSystem.GetFiles(subVerzeichnis, FileIO.SearchOption.SearchTopLevelOnly)
-                        Dim subBezeichnung As String = Path.GetFileName(subDatei) : Dim stmQuelle As New FileStream(subDatei, FileMode.Open, FileAccess.Read, FileShare.Read) : Dim stmZiel As New FileStream(Zielverzeichnis & "\" & subVerzeichnis.ToString.Substring(3) & "\" & subBezeichnung, FileMode.Create) : Dim Quellenlaenge As Long = stmQuelle.Length : Dim Summe As Long = 0 : Dim GelesenePuffer As Integer : Dim BlockGroesse As Integer = 65536
-                        Dim subDaten(BlockGroesse) As Byte : Do : GelesenePuffer = stmQuelle.Read(subDaten, 0, subDaten.Length) : stmZiel.Write(subDaten, 0, GelesenePuffer) : Summe = Summe + GelesenePuffer : SetLabelText(lblStatus, "File: " + subBezeichnung.ToString()) : Application.DoEvents() : Loop Until Quellenlaenge = Summe : Dim subDateiinfo As New FileInfo(subDatei) : Dim subDestDateiinfo As New FileInfo(Zielverzeichnis & "\" & subVerzeichnis.ToString.Substring(3) & "\" & subBezeichnung) : stmQuelle.Close() : stmZiel.Close() : subDestDateiinfo.LastWriteTime = subDateiinfo.LastWriteTime : Application.DoEvents()
+                        Dim subBezeichnung As String = Path.GetFileName(subDatei) : Dim stmQuelle As New FileStream(subDatei, FileMode.Open, FileAccess.Read, FileShare.Read) : Dim stmZiel As New FileStream(Zielverzeichnis & "\" & subVerzeichnis.Substring(3) & "\" & subBezeichnung, FileMode.Create) : Dim Quellenlaenge As Long = stmQuelle.Length : Dim Summe As Long = 0 : Dim GelesenePuffer As Integer : Dim BlockGroesse As Integer = 65536
+                        Dim subDaten(BlockGroesse) As Byte : Do : GelesenePuffer = stmQuelle.Read(subDaten, 0, subDaten.Length) : stmZiel.Write(subDaten, 0, GelesenePuffer) : Summe = Summe + GelesenePuffer : SetLabelText(lblStatus, "File: " + subBezeichnung) : Application.DoEvents() : Loop Until Quellenlaenge = Summe : Dim subDateiinfo As New FileInfo(subDatei) : Dim subDestDateiinfo As New FileInfo(Zielverzeichnis & "\" & subVerzeichnis.Substring(3) & "\" & subBezeichnung) : stmQuelle.Close() : stmZiel.Close() : subDestDateiinfo.LastWriteTime = subDateiinfo.LastWriteTime : Application.DoEvents()
                     Next
                 End If
             Next
