@@ -105,13 +105,13 @@ Public Class GUI
         On Error Resume Next
         ' The first two characters give the drive, e.g. "C:" from "C:\Games\Need for Speed II". On
         ' Error Resume Next passes over a path that is too short or has an unknown drive.
-        Dim strFree As String = txtZiel.Text.Substring(0, 2) : Dim bytFree As DriveInfo = My.Computer.FileSystem.GetDriveInfo(strFree)
-        If Not bytFree.IsReady Then
+        Dim strFree As String = txtZiel.Text.Substring(0, 2) : Dim drvFree As DriveInfo = My.Computer.FileSystem.GetDriveInfo(strFree)
+        If Not drvFree.IsReady Then
             lblSpeicher.ForeColor = Color.LightPink : lblSpeicher.Text = "Drive is not accessible."
         Else
-            If bytFree.TotalFreeSpace > reqSpeicher Then lblSpeicher.ForeColor = Color.GreenYellow Else lblSpeicher.ForeColor = Color.LightPink
+            If drvFree.TotalFreeSpace > reqSpeicher Then lblSpeicher.ForeColor = Color.GreenYellow Else lblSpeicher.ForeColor = Color.LightPink
             ' 1073741824 is 2^30, so 5368709120 free bytes shows as "5 Gb".
-            Dim Speicher As Decimal = Math.Round(bytFree.TotalFreeSpace / 1073741824, 2) : lblSpeicher.Text = "Free space: " & Speicher & " Gb"
+            Dim Speicher As Decimal = Math.Round(drvFree.TotalFreeSpace / 1073741824, 2) : lblSpeicher.Text = "Free space: " & Speicher & " Gb"
         End If
     End Sub
 
@@ -167,15 +167,15 @@ Public Class GUI
         Try
             Dim topDatei As String : Dim topDaten As Byte()
             SetLabelText(lblStatus, "Preparing ...")
-            For Each GameRoot As String In My.Computer.FileSystem.GetFiles(Quellverzeichnis, FileIO.SearchOption.SearchTopLevelOnly)
+            For Each topQuelldatei As String In My.Computer.FileSystem.GetFiles(Quellverzeichnis, FileIO.SearchOption.SearchTopLevelOnly)
                 ' Top-level disc files are copied in blocks of 65536 bytes. The array has 65537
                 ' elements, because VB takes the bound as the upper index. For an empty file, the
                 ' loop runs once and stops when Summe = 0 = length.
-                topDatei = Path.GetFileName(GameRoot) : Dim stmQuelle As New FileStream(GameRoot, FileMode.Open, FileAccess.Read, FileShare.Read) : Dim stmZiel As New FileStream(Zielverzeichnis & "\" & topDatei, FileMode.Create) : Dim Quellenlaenge As Long = stmQuelle.Length : Dim Summe As Long = 0 : Dim GelesenePuffer As Integer : Dim BlockGroesse As Integer = 65536
+                topDatei = Path.GetFileName(topQuelldatei) : Dim stmQuelle As New FileStream(topQuelldatei, FileMode.Open, FileAccess.Read, FileShare.Read) : Dim stmZiel As New FileStream(Zielverzeichnis & "\" & topDatei, FileMode.Create) : Dim Quellenlaenge As Long = stmQuelle.Length : Dim Summe As Long = 0 : Dim GelesenePuffer As Integer : Dim BlockGroesse As Integer = 65536
                 topDaten = New Byte(BlockGroesse) {} : Do : GelesenePuffer = stmQuelle.Read(topDaten, 0, topDaten.Length) : stmZiel.Write(topDaten, 0, GelesenePuffer) : Summe = Summe + GelesenePuffer : SetLabelText(lblStatus, "File: " + topDatei) : Application.DoEvents() : Loop Until Quellenlaenge = Summe
                 ' The timestamp is set after both streams are closed, so that the flush on Close
                 ' does not overwrite it.
-                Dim SrcDateiinfo As New FileInfo(GameRoot) : Dim DestDateiinfo As New FileInfo(Zielverzeichnis & "\" & topDatei) : stmQuelle.Close() : stmZiel.Close() : DestDateiinfo.LastWriteTime = SrcDateiinfo.LastWriteTime : Application.DoEvents()
+                Dim SrcDateiinfo As New FileInfo(topQuelldatei) : Dim DestDateiinfo As New FileInfo(Zielverzeichnis & "\" & topDatei) : stmQuelle.Close() : stmZiel.Close() : DestDateiinfo.LastWriteTime = SrcDateiinfo.LastWriteTime : Application.DoEvents()
             Next
             For Each subVerzeichnis As String In My.Computer.FileSystem.GetDirectories(Quellverzeichnis, FileIO.SearchOption.SearchAllSubDirectories, "*")
                 ' Only FEDATA and GAMEDATA trees are copied. Because the search goes through all
